@@ -136,17 +136,20 @@ Public Class Form1
 
             connStr.Open()
 
-            ' arrCol must not be longer than arrDBValue. Each UPDATE has no WHERE, so every
-            ' Company row gets the value. OLE DB binds "?" by position, so the parameter name is
-            ' not used.
-            For i = 0 To arrCol.Length - 1
-                sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
-                ' If() turns Nothing into an empty string so the parameter always carries a value.
-                sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
-                sqlCmd.ExecuteNonQuery()
-            Next
-
-            connStr.Close()
+            ' A failed UPDATE still closes the connection.
+            Try
+                ' arrCol must not be longer than arrDBValue. Each UPDATE has no WHERE, so every
+                ' Company row gets the value. OLE DB binds "?" by position, so the parameter name is
+                ' not used.
+                For i = 0 To arrCol.Length - 1
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
+                    ' If() turns Nothing into an empty string so the parameter always carries a value.
+                    sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
+                    sqlCmd.ExecuteNonQuery()
+                Next
+            Finally
+                connStr.Close()
+            End Try
         ElseIf getItineraryWizardVersion() = 31 Then
             arrDBValue(0) = cmp_cname.Text
             arrDBValue(1) = cmp_ename.Text
@@ -169,19 +172,21 @@ Public Class Form1
 
             connStr.Open()
 
-            For i = 0 To arrCol.Length - 1
-                sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
-                sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
-                sqlCmd.ExecuteNonQuery()
-            Next
+            Try
+                For i = 0 To arrCol.Length - 1
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
+                    sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
+                    sqlCmd.ExecuteNonQuery()
+                Next
 
-            For i = 0 To arrColARow.Length - 1
-                sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrColARow(i) & " = ?", connStr)
-                sqlCmd.Parameters.AddWithValue("@value", If(arrDBValueARow(i), ""))
-                sqlCmd.ExecuteNonQuery()
-            Next
-
-            connStr.Close()
+                For i = 0 To arrColARow.Length - 1
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrColARow(i) & " = ?", connStr)
+                    sqlCmd.Parameters.AddWithValue("@value", If(arrDBValueARow(i), ""))
+                    sqlCmd.ExecuteNonQuery()
+                Next
+            Finally
+                connStr.Close()
+            End Try
 
         End If
 

@@ -109,19 +109,22 @@ Module Module1
         Call selectCompany(arrColARow, arrDBValueARow)
     End Sub
 
-    ' Reads the columns of the first Company row of pathDB into values.
+    ' Reads the columns of the first Company row of pathDB into values; a failed read still closes pathDB.
     Private Sub selectCompany(ByVal columns() As String, ByVal values() As String)
         connStr = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pathDB & "; Persist Security Info=False")
         connStr.Open()
-        sqlCmd = New OleDb.OleDbCommand("SELECT " & String.Join(", ", columns) & " FROM Company", connStr)
-        Dim reader = sqlCmd.ExecuteReader()
-        If reader.Read() Then
-            For i = 0 To columns.Length - 1
-                values(i) = reader(i).ToString()
-            Next
-        End If
-        reader.Close()
-        connStr.Close()
+        Try
+            sqlCmd = New OleDb.OleDbCommand("SELECT " & String.Join(", ", columns) & " FROM Company", connStr)
+            Dim reader = sqlCmd.ExecuteReader()
+            If reader.Read() Then
+                For i = 0 To columns.Length - 1
+                    values(i) = reader(i).ToString()
+                Next
+            End If
+            reader.Close()
+        Finally
+            connStr.Close()
+        End Try
     End Sub
 
     ''' <summary>
