@@ -132,9 +132,9 @@ Public Class Form1
             ' This exact-match test is case-sensitive under the default Option Compare Binary.
             If arrDBValue(10) = "C:\fp\PrintWizard\LOGO.bmp" Then arrDBValue(10) = "C:\fp\Itwz\logo.bmp"
 
-            connStr = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PATHITWZ & "\Data\sys.mdb; Persist Security Info=False")
+            conn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PATHITWZ & "\Data\sys.mdb; Persist Security Info=False")
 
-            connStr.Open()
+            conn.Open()
 
             ' A failed UPDATE still closes the connection.
             Try
@@ -142,13 +142,13 @@ Public Class Form1
                 ' Company row gets the value. OLE DB binds "?" by position, so the parameter name is
                 ' not used.
                 For i = 0 To arrCol.Length - 1
-                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", conn)
                     ' If() turns Nothing into an empty string so the parameter always carries a value.
                     sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
                     sqlCmd.ExecuteNonQuery()
                 Next
             Finally
-                connStr.Close()
+                conn.Close()
             End Try
         ElseIf getItineraryWizardVersion() = 31 Then
             arrDBValue(0) = cmp_cname.Text
@@ -168,24 +168,24 @@ Public Class Form1
 
             If arrDBValue(10) = "C:\fp\PrintWizard\LOGO.bmp" Then arrDBValue(10) = "C:\fp\Itwz\logo.bmp"
 
-            connStr = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PATHITWZ & "\Data\sys.mdb; Persist Security Info=False")
+            conn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PATHITWZ & "\Data\sys.mdb; Persist Security Info=False")
 
-            connStr.Open()
+            conn.Open()
 
             Try
                 For i = 0 To arrCol.Length - 1
-                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", connStr)
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrCol(i) & " = ?", conn)
                     sqlCmd.Parameters.AddWithValue("@value", If(arrDBValue(i), ""))
                     sqlCmd.ExecuteNonQuery()
                 Next
 
                 For i = 0 To arrColARow.Length - 1
-                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrColARow(i) & " = ?", connStr)
+                    sqlCmd = New OleDb.OleDbCommand("UPDATE Company SET " & arrColARow(i) & " = ?", conn)
                     sqlCmd.Parameters.AddWithValue("@value", If(arrDBValueARow(i), ""))
                     sqlCmd.ExecuteNonQuery()
                 Next
             Finally
-                connStr.Close()
+                conn.Close()
             End Try
 
         End If

@@ -29,7 +29,7 @@ Module Module1
     Public arrColARow() As String = {"cmp_eads1", "cmp_eads2", "cmp_eads3"}
     Public arrDBValue(10) As String
     Public arrDBValueARow(2) As String
-    Public connStr As OleDb.OleDbConnection
+    Public conn As OleDb.OleDbConnection
     Public sqlCmd As OleDb.OleDbCommand
 
     Public Function getProgramFilesPath() As String
@@ -111,10 +111,10 @@ Module Module1
 
     ' Reads the columns of the first Company row of pathDB into values; a failed read still closes pathDB.
     Private Sub selectCompany(ByVal columns() As String, ByVal values() As String)
-        connStr = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pathDB & "; Persist Security Info=False")
-        connStr.Open()
+        conn = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pathDB & "; Persist Security Info=False")
+        conn.Open()
         Try
-            sqlCmd = New OleDb.OleDbCommand("SELECT " & String.Join(", ", columns) & " FROM Company", connStr)
+            sqlCmd = New OleDb.OleDbCommand("SELECT " & String.Join(", ", columns) & " FROM Company", conn)
             Dim reader = sqlCmd.ExecuteReader()
             If reader.Read() Then
                 For i = 0 To columns.Length - 1
@@ -123,7 +123,7 @@ Module Module1
             End If
             reader.Close()
         Finally
-            connStr.Close()
+            conn.Close()
         End Try
     End Sub
 
